@@ -100,6 +100,17 @@ Module Define
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Public OperatePower As Byte  '0-5为操作者级，读取数据和部分数据操作，不可修改配置
     ''' <summary>
+    ''' The access levels that may write to the module, valued above the operator levels 0-5.
+    ''' </summary>
+    Public Enum OperatePowerRight As Byte
+        校准权限 = 6
+        工厂权限
+        高级权限
+        工程师权限
+        特殊权限
+        最高权限
+    End Enum
+    ''' <summary>
     ''' Keep 总数 last: it equals the count of the six actions valued 0 to 5.
     ''' </summary>
     Public Enum Action As Byte

@@ -315,7 +315,7 @@ _exit_read_:
                     Dim Tag_GFB0 As Integer
                     ' The extra block of 34 registers from 9000 is read into JZSJData only for
                     ' these two tree tags.
-                    Select Case FrmMain.Tag_treeview
+                    Select Case Tag_treeview
                         Case 1179648, 1183744
                             Tag_GFB0 = 1
                         Case Else
@@ -418,7 +418,7 @@ _exit_read_:
                     FrmMain.TreeLanguage()
                     FrmMain.TreeView1.Nodes(0).Expand()
                     FrmMain.TreeView1.SelectedNode = FrmMain.TreeView1.Nodes(0)
-                    FrmMain.ToolStripLabel4.Text = CStr(IIf(InitValue(1) = Language.语言_英文, "Current Module:", "当前模块："))
+                    FrmMain.ToolStripLabel4.Text = CStr(IIf(InitValue(1) = Language.英文, "Current Module:", "当前模块："))
                     FrmMain.ToolStripLabel4.Visible = True                 
 
                     If InitValue(0) <> "HMP300-2" Then
@@ -438,9 +438,9 @@ _exit_read_:
                     '模块型号：
                    
                     If RealTimeData(&H52) = 0 Then
-                        FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.语言_英文, "HMT300 Module", "HMT300模块"))
+                        FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.英文, "HMT300 Module", "HMT300模块"))
                     ElseIf RealTimeData(&H52) = 360 Then
-                        FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.语言_英文, "JNPDJCA/JNPDJCB", "JNPDJCA/JNPDJCB"))
+                        FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.英文, "JNPDJCA/JNPDJCB", "JNPDJCA/JNPDJCB"))
                     End If
 
                     FrmMain.ToolStripTextBox4.Visible = True
@@ -464,7 +464,7 @@ _exit_read_:
 
                     FrmMain.ToolStripProgressBar1.Value = 0
                     FrmMain.ToolStripProgressBar1.Visible = True
-                    FrmMain.Button1.Text = CStr(IIf(InitValue(1) = Language.语言_英文, "Cancel", "取消"))
+                    FrmMain.Button1.Text = CStr(IIf(InitValue(1) = Language.英文, "Cancel", "取消"))
                     FrmMain.Button1.Visible = True
                     ReadWriteFlag = 2
                     FrmMain.fr.Enabled = False
