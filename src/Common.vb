@@ -5,10 +5,17 @@ Module Common
     Public Const c_StrReg As Integer = 10 '一个配置字符串占的寄存器数
 
     ''' <summary>
+    ''' A data file shipped beside the program.
+    ''' </summary>
+    Function DataFile(ByVal Name As String) As String
+        Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name)
+    End Function
+
+    ''' <summary>
     ''' Reads Init.ini, one "name=value" line for each name of InitStr, into InitValue.
     ''' </summary>
     Sub ReadInitValue()
-        Dim FileName As String = IO.Path.Combine(Application.StartupPath, "Init.ini")
+        Dim FileName As String = DataFile("Init.ini")
         If Not IO.File.Exists(FileName) Then
             MsgBox(Info(info_Text.初始化配置文件不存在_请与厂家联系), vbCritical, Info(info_Text.初始化错误))
             End
@@ -26,7 +33,7 @@ Module Common
     ''' Loads the font library ZK.dat: Hzk, Ezk, Tzk and Qzk one after the other.
     ''' </summary>
     Sub ReadWords()
-        Dim FileName As String = IO.Path.Combine(Application.StartupPath, "ZK.dat")
+        Dim FileName As String = DataFile("ZK.dat")
         If Not IO.File.Exists(FileName) Then
             MsgBox(Info(info_Text.缺少字库文件_请与厂家联系), vbCritical, Info(info_Text.错误))
             Exit Sub
@@ -48,7 +55,7 @@ Module Common
     ''' of the model that InitValue(0) names.
     ''' </summary>
     Sub InitConfig_Init()
-        Dim FileName As String = IO.Path.Combine(Application.StartupPath, "Config.dat")
+        Dim FileName As String = DataFile("Config.dat")
         If Not IO.File.Exists(FileName) Then
             MsgBox(Info(info_Text.读取配置数据错误), vbCritical, Info(info_Text.初始化错误))
             End

@@ -2,8 +2,8 @@
 ' with functions 3, 5 and 6 on a pseudo-terminal whose other end is linked at the path given on the
 ' command line, where the program's settings (端口) point its port. It holds the registers of the
 ' map that the program reads and writes: the configuration blocks, with two strings at 3000 and
-' 3010, the live registers 0-188 (some of them changing with time, the model at &H52), and the
-' calibration block 9000-9033. Each register holds its own address until it is written.
+' 3010, the live registers 0-188 (most of them moving with time, the model at &H52), and the
+' calibration block 9000-9033. Each of these holds its own address until it is written.
 ' It answers only at its own baud rate, refuses a read of more than 32 registers, and prints each
 ' request it serves.
 ' Use: mono ModuleSim.exe PATH [BAUD [MODEL]]   (BAUD 9600 by default, MODEL 0 or 360)
@@ -129,14 +129,14 @@ Module ModuleSim
         Return {Req(0), CByte(Req(1) Or &H80), Code, 0, 0}
     End Function
 
-    ''' <summary>A live register: the model at &amp;H52, the 32-bit pairs and the frequency (24)
-    ''' moving with time, the others holding their own number.</summary>
+    ''' <summary>A live register: the bit words 0-8 hold their own number, &amp;H52 the model, and
+    ''' the others move with time between 10 r and 10 r + 100, or as a 32-bit pair.</summary>
     Function Live(ByVal r As Integer) As Integer
         If r = &H52 Then Return Model
+        If r < 9 Then Return r
         If Array.IndexOf(Pairs, r) >= 0 Then Return Pair(r) And &HFFFF
         If Array.IndexOf(Pairs, r - 1) >= 0 Then Return (Pair(r - 1) >> 16) And &HFFFF
-        If r = 24 Then Return 5000 + Wave(r)
-        Return r
+        Return r * 10 + Wave(r)
     End Function
 
     ''' <summary>The 32-bit value whose low word is at register p; A-phase active power (44) is negative.</summary>
