@@ -123,49 +123,24 @@ Public MustInherit Class ProgramTest
 End Class
 
 ''' <summary>
-''' A serial line whose answers a test writes itself: a pseudo-terminal linked at Path.
+''' A serial line whose answers a test writes itself: a pseudo-terminal linked at Path, made as the
+''' stand-in makes its own.
 ''' </summary>
 Friend Class FakeLine
     Implements IDisposable
-    Declare Function posix_openpt Lib "libc" (ByVal flags As Integer) As Integer
-    Declare Function grantpt Lib "libc" (ByVal fd As Integer) As Integer
-    Declare Function unlockpt Lib "libc" (ByVal fd As Integer) As Integer
-    Declare Function ptsname Lib "libc" (ByVal fd As Integer) As IntPtr
-    Declare Function open_fd Lib "libc" Alias "open" (ByVal path As String, ByVal flags As Integer) As Integer
-    Declare Function close Lib "libc" (ByVal fd As Integer) As Integer
-    Declare Function read Lib "libc" (ByVal fd As Integer, ByVal buf() As Byte, ByVal count As IntPtr) As IntPtr
-    Declare Function write Lib "libc" (ByVal fd As Integer, ByVal buf() As Byte, ByVal count As IntPtr) As IntPtr
-    Declare Function tcgetattr Lib "libc" (ByVal fd As Integer, ByVal termios() As Byte) As Integer
-    Declare Function tcsetattr Lib "libc" (ByVal fd As Integer, ByVal action As Integer, ByVal termios() As Byte) As Integer
-    Declare Sub cfmakeraw Lib "libc" (ByVal termios() As Byte)
-    Declare Function symlink Lib "libc" (ByVal target As String, ByVal linkpath As String) As Integer
     Public ReadOnly Path As String = IO.Path.Combine(IO.Path.GetTempPath(), "hmp300-fake-" & Process.GetCurrentProcess().Id)
-    Private ReadOnly Master, Slave As Integer
-
-    Public Sub New()
-        Master = posix_openpt(&H102)
-        grantpt(Master)
-        unlockpt(Master)
-        Dim Name As String = Runtime.InteropServices.Marshal.PtrToStringAnsi(ptsname(Master))
-        Slave = open_fd(Name, &H102)
-        Dim t(255) As Byte
-        tcgetattr(Slave, t)
-        cfmakeraw(t)
-        tcsetattr(Slave, 0, t)
-        IO.File.Delete(Path)
-        symlink(Name, Path)
-    End Sub
+    Private ReadOnly Master As Integer = ModuleSim.ModuleSim.OpenLine(Path)
 
     ''' <summary>A read of register 1000 that this line answers with Reply (Nothing: no answer).</summary>
     Public Function Exchange(ByVal Reply() As Byte) As Boolean
         Dim Line As New Threading.Thread(Sub()
                                              Dim Req(7) As Byte, Got As Integer = 0
                                              Do While Got < 8
-                                                 Dim b(7 - Got) As Byte, n As Integer = CInt(read(Master, b, New IntPtr(b.Length)))
+                                                 Dim b(7 - Got) As Byte, n As Integer = CInt(ModuleSim.ModuleSim.read(Master, b, New IntPtr(b.Length)))
                                                  Array.Copy(b, 0, Req, Got, n)
                                                  Got += n
                                              Loop
-                                             If Reply IsNot Nothing Then write(Master, Reply, New IntPtr(Reply.Length))
+                                             If Reply IsNot Nothing Then ModuleSim.ModuleSim.write(Master, Reply, New IntPtr(Reply.Length))
                                          End Sub)
         Line.Start()
         Exchange = ReadWriteData(0, 3, 1000, 1, 0)
@@ -180,8 +155,6 @@ Friend Class FakeLine
 
     Public Sub Dispose() Implements IDisposable.Dispose
         COM.Close()
-        close(Slave)
-        close(Master)
         IO.File.Delete(Path)
     End Sub
 End Class

@@ -46,21 +46,10 @@ Module ModuleSim
         PutText(3000, "站点Site-1")
         PutText(3010, "机组Gen-2")
 
-        Master = posix_openpt(O_RDWR_NOCTTY)
-        grantpt(Master)
-        unlockpt(Master)
-        Dim SlaveName As String = Marshal.PtrToStringAnsi(ptsname(Master))
-        ' The stand-in keeps the slave open itself, or the master reads EIO once the program closes it.
-        Dim Slave As Integer = open_fd(SlaveName, O_RDWR_NOCTTY)
-        Dim t(255) As Byte
-        tcgetattr(Slave, t)
-        cfmakeraw(t)
-        tcsetattr(Slave, 0, t)
-        IO.File.Delete(LinkPath)
-        symlink(SlaveName, LinkPath)
-        Console.WriteLine("module stand-in: {0} -> {1}, {2} baud, model {3}", LinkPath, SlaveName, Baud, Model)
+        Master = OpenLine(LinkPath)
+        Console.WriteLine("module stand-in: {0}, {1} baud, model {2}", LinkPath, Baud, Model)
 
-        Dim Buf As New List(Of Byte), Chunk(255) As Byte
+        Dim Buf As New List(Of Byte), Chunk(255) As Byte, t(255) As Byte
         Do
             Dim n As Integer = CInt(read(Master, Chunk, New IntPtr(Chunk.Length)))
             If n <= 0 Then
@@ -88,6 +77,25 @@ Module ModuleSim
             Loop
         Loop
     End Sub
+
+    ''' <summary>
+    ''' Makes a pseudo-terminal, links its slave at LinkPath and returns the master. The slave is kept
+    ''' open here in raw mode, or the master reads EIO once the program closes the port.
+    ''' </summary>
+    Function OpenLine(ByVal LinkPath As String) As Integer
+        Dim Line As Integer = posix_openpt(O_RDWR_NOCTTY)
+        grantpt(Line)
+        unlockpt(Line)
+        Dim SlaveName As String = Marshal.PtrToStringAnsi(ptsname(Line))
+        Dim Slave As Integer = open_fd(SlaveName, O_RDWR_NOCTTY)
+        Dim t(255) As Byte
+        tcgetattr(Slave, t)
+        cfmakeraw(t)
+        tcsetattr(Slave, 0, t)
+        IO.File.Delete(LinkPath)
+        symlink(SlaveName, LinkPath)
+        Return Line
+    End Function
 
     ''' <summary>The answer to an 8-byte request, with room for its CRC at the end.</summary>
     Function Answer(ByVal Req() As Byte) As Byte()
