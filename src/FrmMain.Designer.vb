@@ -111,6 +111,7 @@ Namespace Form_FrmMain
             Me.StatusStrip1.Size = New System.Drawing.Size(800, 26)
             Me.ToolStripLabel4.Name = "ToolStripLabel4"
             Me.ToolStripLabel4.Visible = False
+            Me.ToolStripTextBox4.AutoSize = False
             Me.ToolStripTextBox4.Name = "ToolStripTextBox4"
             Me.ToolStripTextBox4.ReadOnly = True
             Me.ToolStripTextBox4.Size = New System.Drawing.Size(200, 23)
