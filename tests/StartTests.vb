@@ -19,6 +19,23 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub Ticks_RunOneStepAtATime()
+        Frm.TmrMain.Enabled = True
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do While Watch.ElapsedMilliseconds < 3000
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+        Frm.TmrMain.Enabled = False
+        Dim Served() As String = Dev.Served()
+        Assert.Equal({"read 1000 x1", "read 1000 x1", "read 1000 x27", "read 1200 x32", "read 1232 x22", "read 1100 x16", "read 1400 x30", _
+                      "read 1300 x15", "read 1600 x12", "read 3000 x32", "read 3032 x8", "read 4700 x32", "read 4732 x32", "read 4764 x32", _
+                      "read 4796 x24"}, Served.Skip(1).Take(15))
+        Dim Poll() As String = {"read 0 x32", "read 32 x32", "read 64 x32", "read 96 x32", "read 128 x32", "read 160 x29"}
+        Assert.Equal(Poll.Concat(Poll).Concat(Poll), Served.Skip(16).Take(18))
+    End Sub
+
+    <Fact>
     Sub FontOfTheWrongSize_IsReported()
         Dim Font As String = DataFile("ZK.dat"), Saved() As Byte = IO.File.ReadAllBytes(Font)
         Try

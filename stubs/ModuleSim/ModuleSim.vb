@@ -4,10 +4,9 @@
 ' map that the program reads and writes: the configuration blocks, with two strings at 3000 and
 ' 3010, the live registers 0-188 (most of them moving with time, the model at &H52), and the
 ' calibration block 9000-9033. Each of these holds its own address until it is written.
-' It answers only at its own baud rate, refuses a read of more than 32 registers, and prints each
-' request it serves.
+' It answers only at its own baud rate, as slowly as a line at that rate would carry the answer,
+' refuses a read of more than 32 registers, and prints each request it serves.
 ' Use: mono ModuleSim.exe PATH [BAUD [MODEL]]   (BAUD 9600 by default, MODEL 0 or 360)
-Imports System.Runtime.InteropServices
 
 Module ModuleSim
     Declare Function posix_openpt Lib "libc" (ByVal flags As Integer) As Integer
@@ -73,6 +72,9 @@ Module ModuleSim
                 Dim c As Integer = Crc(Ans, Ans.Length - 2)
                 Ans(Ans.Length - 2) = CByte(c And &HFF)
                 Ans(Ans.Length - 1) = CByte(c >> 8)
+                ' A pseudo-terminal has no line speed: the answer comes when the request and it would
+                ' have crossed a real line at this rate, 11 bits a byte.
+                Threading.Thread.Sleep((Req.Length + Ans.Length) * 11 * 1000 \ Baud)
                 write(Master, Ans, New IntPtr(Ans.Length))
             Loop
         Loop
@@ -86,7 +88,7 @@ Module ModuleSim
         Dim Line As Integer = posix_openpt(O_RDWR_NOCTTY)
         grantpt(Line)
         unlockpt(Line)
-        Dim SlaveName As String = Marshal.PtrToStringAnsi(ptsname(Line))
+        Dim SlaveName As String = Runtime.InteropServices.Marshal.PtrToStringAnsi(ptsname(Line))
         Dim Slave As Integer = open_fd(SlaveName, O_RDWR_NOCTTY)
         Dim t(255) As Byte
         tcgetattr(Slave, t)
