@@ -12,6 +12,13 @@ Module Common
     End Function
 
     ''' <summary>
+    ''' True when the settings ask for English (语言 other than 0).
+    ''' </summary>
+    Function English() As Boolean
+        Return Val(InitValue(1)) <> Language.简体中文
+    End Function
+
+    ''' <summary>
     ''' Reads Init.ini, one "name=value" line for each name of InitStr, into InitValue.
     ''' </summary>
     Sub ReadInitValue()
@@ -80,7 +87,7 @@ Module Common
         Dim Name_E() As String = {"Trip Stop", "Trip", "Warn", "Block", "Indication", "None"}
         ReDim ActionType(Action.总数 - 1)
         For i As Integer = 0 To Action.总数 - 1
-            ActionType(i) = If(Val(InitValue(1)) = Language.简体中文, CType(i, Action).ToString(), Name_E(i))
+            ActionType(i) = If(English(), Name_E(i), CType(i, Action).ToString())
         Next
     End Sub
 
@@ -88,8 +95,8 @@ Module Common
     ''' The message in the language of InitValue(1).
     ''' </summary>
     Function Info(ByVal Index As info_Text) As String
-        If Val(InitValue(1)) = Language.简体中文 Then Return info_Text_C(Index)
-        Return info_Text_E(Index)
+        If English() Then Return info_Text_E(Index)
+        Return info_Text_C(Index)
     End Function
 
     ''' <summary>
@@ -97,7 +104,7 @@ Module Common
     ''' </summary>
     Sub AddComboItem(ByVal Combo As ComboBox, ByVal Items_C() As String, ByVal Items_E() As String)
         Combo.Items.Clear()
-        Combo.Items.AddRange(If(Val(InitValue(1)) = Language.简体中文, Items_C, Items_E))
+        Combo.Items.AddRange(If(English(), Items_E, Items_C))
     End Sub
 
     ''' <summary>

@@ -7,10 +7,6 @@ Namespace Form_FrmMain
         Public Const TAG_JZ As Integer = 1179648 '校准数据 9000-9033 的节点
         Private Busy As Boolean
 
-        Private Function English() As Boolean
-            Return Val(InitValue(1)) <> Language.简体中文
-        End Function
-
         Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
             Works()
             LanguageHelper.SetLanguage(If(English(), "en", "zh-CN"), Me)
