@@ -81,14 +81,17 @@ Module Comm
         Try
             COM.DiscardInBuffer()
             COM.Write(Frame, 0, Frame.Length)
-            ' Mono never raises DataReceived: the answer is polled for, and the windows work meanwhile.
+            ' Mono never raises DataReceived: the answer is polled for, and the windows work meanwhile;
+            ' the time spent in their handlers (a dialog held open) does not count against the time-out.
             Dim Watch As Stopwatch = Stopwatch.StartNew()
             Do While Got < AnsLen And Watch.ElapsedMilliseconds < c_RxdTimeOut
                 If COM.BytesToRead > 0 Then
                     Got += COM.Read(Ans, Got, Math.Min(COM.BytesToRead, AnsLen - Got))
                     If Got >= 2 AndAlso Ans(1) = (Func Or &H80) Then AnsLen = 5
                 Else
+                    Watch.Stop()
                     Application.DoEvents()
+                    Watch.Start()
                     Threading.Thread.Sleep(1)
                 End If
             Loop
