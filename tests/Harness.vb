@@ -96,11 +96,12 @@ Public MustInherit Class ProgramTest
 
     ''' <summary>
     ''' Runs Act, answering each dialog that it shows: a message box with Answer, a dialog that asks
-    ''' for a text (password, file name) with Input and its accept button. Returns the messages.
+    ''' for a text (password, file name) with Input and its accept button, about Wait ms after Act
+    ''' starts. Returns the messages.
     ''' </summary>
-    Friend Shared Function Boxes(ByVal Act As System.Action, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Input As String = "") As List(Of String)
+    Friend Shared Function Boxes(ByVal Act As System.Action, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Input As String = "", Optional ByVal Wait As Integer = 50) As List(Of String)
         Dim Texts As New List(Of String)
-        Using T As New Timer With {.Interval = 50}
+        Using T As New Timer With {.Interval = Wait}
             AddHandler T.Tick, Sub()
                                    For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If Not F.Visible Or Not F.Modal Then Continue For

@@ -68,7 +68,16 @@ Public Class SerialTests
         Frm.TreeView1.SelectedNode = Frm.TreeView1.Nodes(0).Nodes(1)
         Edit(3, "77")
         Dev.Clear()
-        Boxes(AddressOf Frm.WriteConfigMenuItem.PerformClick, DialogResult.Yes)
+        ' The item is clicked while a polling step waits on the line, and its box stays open longer
+        ' than the answer's time-out.
+        Using Click As New Timer With {.Interval = 1}
+            AddHandler Click.Tick, Sub()
+                                       Click.Stop()
+                                       Frm.WriteConfigMenuItem.PerformClick()
+                                   End Sub
+            Click.Start()
+            Assert.Equal(1, Boxes(AddressOf Module_Main, DialogResult.Yes, Wait:=2 * c_RxdTimeOut).Count)
+        End Using
         Assert.Equal({"模块配置写入完成!"}, Boxes(AddressOf Module_Main))
         Assert.Equal({"write 1203 = 77"}, Dev.Served().Where(Function(l) l.StartsWith("write")))
         Assert.Equal(77US, ModConfig(30))
