@@ -7,8 +7,8 @@ Public Class Frm_Along1
     Dim MinY As Integer
     Dim MaxY As Integer
     ''' <summary>
-    ''' Ten series of 100000 samples each. At the 240 ms tick this is about 6.7 hours of plotting
-    ''' before Button2 resets count.
+    ''' Ten series of 100000 samples each. At the 240 ms tick this is about 6.7 hours of plotting;
+    ''' then the ticks record nothing more until Button2 resets count.
     ''' </summary>
     Dim DisplayData(9, 99999) As Double
     Dim count As Integer = 0
@@ -82,11 +82,13 @@ Public Class Frm_Along1
 
     ''' <summary>
     ''' Each tick writes slot "count" for all ten series, redraws them, then advances count. A tick
-    ''' with a data or communication error exits before count moves, so no row is recorded for it.
+    ''' with a data or communication error, or with DisplayData full, exits before count moves, so no
+    ''' row is recorded for it.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         '根据COM通讯标识来判断是否出现数据错误或通讯错误，若出现错误，则返回                   
         If (ComData_Err = True) Or (Com_Err = True) Then Exit Sub
+        If count > DisplayData.GetUpperBound(1) Then Exit Sub
         fillData(cbo_1.SelectedIndex, 0)
         fillData(cbo_2.SelectedIndex, 1)
         fillData(cbo_3.SelectedIndex, 2)

@@ -53,6 +53,12 @@ Public Class AnalysisTests
         Assert.False(Along.Timer1.Enabled)
         Along.Button1.PerformClick()
         Assert.True(Along.Timer1.Enabled)
+        ' A full trend (100000 samples, about 6.7 hours) keeps its samples and records no more.
+        GetType(Frm_Along1).GetField("count", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Along, 99999)
+        Plot(100000)
+        Threading.Thread.Sleep(3 * Along.Timer1.Interval)
+        Application.DoEvents()
+        Assert.Equal(100000, Plot(100000).X.Count)
         Along.Button2.PerformClick()
         Assert.Equal(0, CType(Along.AxTChart1.Series(0), TeeChart.Series).X.Count)
     End Sub
