@@ -305,7 +305,6 @@ _exit_read_:
                     For i As Integer = 0 To c_TotalRealTimeReg - 1
                         RealTimeData(i) = CUShort(InData(i))
                     Next
-                    RealTimeData(&H24) = Int(Rnd() * 100)
                     ContorlType = CUShort(RealTimeData(&H52))
                     InitValue(0) = "HMP300-2"
                     FrmMain.Text = "HMT300 V" & MODULE_VERSION

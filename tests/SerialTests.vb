@@ -37,6 +37,7 @@ Public Class SerialTests
         Assert.Equal(2, WorkNum)
         Assert.Equal({0US, 1US, 2US, 3US, 4US, 5US, 6US, 7US, 8US}, BitData)
         Assert.InRange(RealTimeData(100), 1000US, 1100US)
+        Assert.InRange(RealTimeData(&H24), 360US, 460US)
         Assert.Equal("HMT300 V" & MODULE_VERSION, Frm.Text)
         Assert.Equal({"read 0 x32", "read 32 x32", "read 64 x32", "read 96 x32", "read 128 x32", "read 160 x29"}, Dev.Served())
     End Sub
