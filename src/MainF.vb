@@ -285,11 +285,11 @@ _exit_read_:
                     For i As Integer = 0 To c_TotalMonitorAlongReg - 1
                         RealTimeData(i) = CUShort(InData(i))
                     Next
-                    ' RealTimeData(&H52) is the value later used to choose the model and the
-                    ' defaults in step 5.
+                    ' RealTimeData(&H52) names the model here, and is used again to choose the
+                    ' model and the defaults in step 5.
                     ContorlType = CUShort(RealTimeData(&H52))
-                    InitValue(0) = "HMP300-2"
-                    FrmMain.Text = "HMT300 V" & MODULE_VERSION
+                    InitValue(0) = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB", "HMP300-2")
+                    FrmMain.Text = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB V", "HMT300 V") & MODULE_VERSION
                    
                 Else
                     If Not ReadWriteData(ModAddr, 3, 0, c_TotalRealTimeReg, 0) Then
@@ -306,8 +306,8 @@ _exit_read_:
                         RealTimeData(i) = CUShort(InData(i))
                     Next
                     ContorlType = CUShort(RealTimeData(&H52))
-                    InitValue(0) = "HMP300-2"
-                    FrmMain.Text = "HMT300 V" & MODULE_VERSION
+                    InitValue(0) = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB", "HMP300-2")
+                    FrmMain.Text = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB V", "HMT300 V") & MODULE_VERSION
 
 
                    

@@ -58,6 +58,10 @@ Public Class SerialTests
         Assert.Equal(8, Frm.TreeView1.Nodes(0).Nodes.Count)
         Assert.Equal(c_TotalModConfigReg, Frm.fr.Rows.Count)
         Assert.Equal("1230", Frm.fr.Rows(57).Cells(1).Value.ToString())
+        ' Polling goes on under the model that was read.
+        Module_Main()
+        Assert.Equal("JNPDJCA/JNPDJCB", InitValue(0))
+        Assert.StartsWith("JNPDJCA/JNPDJCB V", Frm.Text)
     End Sub
 
     <Fact>
