@@ -238,7 +238,8 @@ Module ParaSet
     ''' </summary>
     Public DisCurve As Curve
  
-    Public EngState_C() As String = {"待机", "起动输出", "起动等待", "带载稳定", "等待带载", "瞬态故障", "正常运行", "停机等待"}
+    Public EngState_C() As String = {"待机", "起动输出", "起动等待", "带载稳定", "等待带载", "瞬态故障", "正常运行", _
+                                     "停机等待", "停机怠速", "得电停机保持", "停机等待", "停机失败"}
     Public EngState_E() As String = {"Standby", "Crank", "Crank Wait", "Loading Stable", "Wait For Load", "Transient Fault", "Running Normal", _
                                      "Wait For Stop", "Stop Idle", "ETS Hold", "Wait For Stop", "Stop Failure"}
 
