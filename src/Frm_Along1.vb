@@ -290,11 +290,11 @@ Public Class Frm_Along1
         If (Timer1.Enabled = True And pause = False) Then
             Me.Timer1.Enabled = False
             pause = True
-            Me.Button1.Text = "继续"
+            Me.Button1.Text = If(English(), "Continue", "继续")
         ElseIf pause = True Then
             Me.Timer1.Enabled = True
             pause = False
-            Me.Button1.Text = "暂停"
+            Me.Button1.Text = If(English(), "Pause", "暂停")
         End If
     End Sub
 
@@ -461,10 +461,10 @@ Public Class Frm_Along1
             If ComBox1.SelectedIndex = ComBox(j).SelectedIndex Then
                 If ComBox1.SelectedIndex > 0 Then
                     MsgBox(Info(info_Text.错误), MsgBoxStyle.Exclamation, Info(info_Text.警告))
-                    ' Setting SelectedIndex raises SelectedIndexChanged again before the series is
-                    ' switched off below.
+                    ' Setting SelectedIndex raises SelectedIndexChanged again; the series stays on
+                    ' only when the earlier item is a real one.
                     ComBox1.SelectedIndex = CInt(ComBox1.Tag)
-                    AxTChart1.Series(index).Active = False
+                    AxTChart1.Series(index).Active = ComBox1.SelectedIndex > 0
                     Exit Sub
                 End If
             End If
