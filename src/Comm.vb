@@ -77,7 +77,6 @@ Module Comm
         Dim AnsLen As Integer = If(Func = 3, 5 + 2 * Value, 8)
         Dim Ans(AnsLen - 1) As Byte, Got As Integer = 0
         Tmr_Rxd_Flag = False
-        ComData_Err = True
         Try
             COM.DiscardInBuffer()
             COM.Write(Frame, 0, Frame.Length)
@@ -96,8 +95,12 @@ Module Comm
                 End If
             Loop
         Catch ex As Exception
+            ComData_Err = True
             Return False
         End Try
+        ' Set once the wait is over, so that a handler run during it (the data-analysis timer) sees
+        ' how the last exchange went, not a wait in progress.
+        ComData_Err = True
         If Got < AnsLen Then Return False
         Tmr_Rxd_Flag = True
         CRC16(Ans, AnsLen - 2)

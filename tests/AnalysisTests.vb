@@ -38,6 +38,12 @@ Public Class AnalysisTests
         Assert.Equal(CDbl(RealTimeData(37)), S1.Y(0))
         Assert.Equal({"036 有功功率P1低", "029 B相电压基准"}, {S0.Title, S1.Title})
         Assert.True(Along.AxTChart1.Legend.Visible)
+        ' The trend goes on while the polls wait on the line.
+        Along.Button2.PerformClick()
+        For i As Integer = 1 To 6
+            Module_Main()
+        Next
+        Assert.NotEmpty(S0.X)
     End Sub
 
     <Fact>
