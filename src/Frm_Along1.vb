@@ -65,7 +65,7 @@ Public Class Frm_Along1
             cbo_9.SelectedIndex = 0
             cbo_10.SelectedIndex = 0
             ' InitValue(1) = 0 selects Chinese labels, and any other value selects English.
-            If InitValue(1) = 0 Then
+            If InitValue(1) = Language.简体中文 Then
                 Me.Text = "数据分析"
                 Me.Button3.Text = "保存"
                 Me.Button2.Text = "重置"
@@ -145,7 +145,7 @@ Public Class Frm_Along1
                     ' Any address not listed above is a single 16-bit register plotted as read.
                     DisplayData(index, count) = RealTimeData(Address)
             End Select
-            If InitValue(1) = 0 Then
+            If InitValue(1) = Language.简体中文 Then
                 ' The title follows the current selection on every tick, so changing a combo
                 ' renames the series while earlier samples stay in the array.
                 AxTChart1.Series(index).Title = Str_Instrument_HGM9420N_C(selectNum)
@@ -163,7 +163,7 @@ Public Class Frm_Along1
         '计算各个数值
         DisplayData(index, count) = RealTimeData(Address)
         AxTChart1.Series(index).Title = ""
-        If InitValue(1) = 0 Then
+        If InitValue(1) = Language.简体中文 Then
             Me.AxTChart1.Series(index).Title = Str_Instrument_HGM9420N_C(selectNum) & "(" & Me.AxTChart1.Series(index).Title & ")"
         Else
             Me.AxTChart1.Series(index).Title = Str_Instrument_HGM9420N_C(selectNum) & "(" & Me.AxTChart1.Series(index).Title & ")"
@@ -180,7 +180,7 @@ Public Class Frm_Along1
         End If
         Try
             Dim FileDialog As New SaveFileDialog        '将文件对话框实例化
-            If InitValue(1) = 0 Then
+            If InitValue(1) = Language.简体中文 Then
                 FileDialog.Filter = "CSV(.CSV)|*.CSV"                                          '文件类型过滤，用竖线分割，竖线前为类型描述，
             Else
                 FileDialog.Filter = "File(.CSV)|*.CSV"
@@ -190,7 +190,7 @@ Public Class Frm_Along1
             End If
             Dim FileName As String = FileDialog.FileName
             Dim itemNames() As String = New String(9) {}
-            If InitValue(1) = 0 Then
+            If InitValue(1) = Language.简体中文 Then
                 ' Column headers come from the current selections, so a column holds values of
                 ' earlier items if its combo was changed during the run.
                 itemNames(0) = Str_Instrument_HGM9420N_C(Me.cbo_1.SelectedIndex)

@@ -60,17 +60,17 @@ Module MainF
     ''' </summary>
     Sub String_To_IndataConfig()
         Config_string_define(0) = Str_sd(Config_string_define(0), False)
-        Set_Str_Name(154, Config_string_define(0), 2)
+        Set_Str_Name(CONFIG_PY7, Config_string_define(0), 2)
         Config_string_define(1) = Str_sd(Config_string_define(1), False)
-        Set_Str_Name(164, Config_string_define(1), 2)
+        Set_Str_Name(CONFIG_PY7 + c_StrReg, Config_string_define(1), 2)
     End Sub
 
     ''' <summary>
     ''' Config_flag defaults to 0. The callers that have just read from the module pass 1.
     ''' </summary>
     Sub Config_To_String(Optional ByVal Config_flag As Byte = 0)
-        Config_string_define(0) = Get_Str_Name(154, Config_flag)
-        Config_string_define(1) = Get_Str_Name(164, Config_flag)
+        Config_string_define(0) = Get_Str_Name(CONFIG_PY7, Config_flag)
+        Config_string_define(1) = Get_Str_Name(CONFIG_PY7 + c_StrReg, Config_flag)
     End Sub
 
     ''' <summary>
@@ -98,8 +98,8 @@ _exit_read_:
     Private Sub Config_string_addr_init()
         Dim b As UShort
         b = 0
-        Config_string_addr(0) = IndataConfig(154)
-        Config_string_addr(1) = IndataConfig(164)
+        Config_string_addr(0) = IndataConfig(CONFIG_PY7)
+        Config_string_addr(1) = IndataConfig(CONFIG_PY7 + c_StrReg)
     End Sub
 
 
@@ -119,34 +119,34 @@ _exit_read_:
             Exit Function
         End If
 
-        If InitValue(0) = "HMP300-2" Or InitValue(0) = "JNPDJCA/JNPDJCB" Then
+        If InitValue(0) = MODULE_STR Or InitValue(0) = MODULE_EX Then
             Config_string_addr_init()
             For k = 0 To c_TotalModConfigReg - 1
                 ' CancelFlag is checked on every index, so Cancel stops the write at the next
                 ' entry.
                 If ModConfig(k) <> IndataConfig(k) And CancelFlag <> 0 Then
                 Select Case k
-                    ' Maps a buffer index to a register address, for example index &H1B gives 1200
-                    ' and index &H51 gives 1100.
-                    Case 0 To &H1A
+                    ' Maps a buffer index to a register address, for example index CONFIG_PY1 gives
+                    ' 1200 and index CONFIG_PY2 gives 1100.
+                    Case 0 To CONFIG_PY1 - 1
                         n = 1000 + k
-                    Case &H1B To &H50
-                        n = 1200 + k - &H1B
-                    Case &H51 To &H60
-                        n = 1100 + k - &H51
-                    Case &H61 To &H7E
-                        n = 1400 + k - &H61
-                    Case &H7F To &H8D
-                        n = 1300 + k - &H7F
-                    Case &H8E To &H99
-                        n = 1600 + k - &H8E
+                    Case CONFIG_PY1 To CONFIG_PY2 - 1
+                        n = 1200 + k - CONFIG_PY1
+                    Case CONFIG_PY2 To CONFIG_PY3 - 1
+                        n = 1100 + k - CONFIG_PY2
+                    Case CONFIG_PY3 To CONFIG_PY5 - 1
+                        n = 1400 + k - CONFIG_PY3
+                    Case CONFIG_PY5 To CONFIG_PY6 - 1
+                        n = 1300 + k - CONFIG_PY5
+                    Case CONFIG_PY6 To CONFIG_PY7 - 1
+                        n = 1600 + k - CONFIG_PY6
                     ' Entries in this range are never written. Flag marks them and is cleared
                     ' again after the skip.
-                    Case &H9A To &HC1
-                        n = 3000 + k - &H9A
+                    Case CONFIG_PY7 To CONFIG_PY8 - 1
+                        n = 3000 + k - CONFIG_PY7
                         Flag = True
-                    Case &HC2 To c_TotalModConfigReg - 1
-                        n = 4700 + k - &HC2
+                    Case CONFIG_PY8 To c_TotalModConfigReg - 1
+                        n = 4700 + k - CONFIG_PY8
                     Case Else
                         Flag = True
                 End Select
@@ -288,8 +288,8 @@ _exit_read_:
                     ' RealTimeData(&H52) names the model here, and is used again to choose the
                     ' model and the defaults in step 5.
                     ContorlType = CUShort(RealTimeData(&H52))
-                    InitValue(0) = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB", "HMP300-2")
-                    FrmMain.Text = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB V", "HMT300 V") & MODULE_VERSION
+                    InitValue(0) = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, MODULE_STR)
+                    FrmMain.Text = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, HMT300_STR) & " V" & MODULE_VERSION
                    
                 Else
                     If Not ReadWriteData(ModAddr, 3, 0, c_TotalRealTimeReg, 0) Then
@@ -306,8 +306,8 @@ _exit_read_:
                         RealTimeData(i) = CUShort(InData(i))
                     Next
                     ContorlType = CUShort(RealTimeData(&H52))
-                    InitValue(0) = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB", "HMP300-2")
-                    FrmMain.Text = If(RealTimeData(&H52) = 360, "JNPDJCA/JNPDJCB V", "HMT300 V") & MODULE_VERSION
+                    InitValue(0) = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, MODULE_STR)
+                    FrmMain.Text = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, HMT300_STR) & " V" & MODULE_VERSION
 
 
                    
@@ -315,7 +315,7 @@ _exit_read_:
                     ' The extra block of 34 registers from 9000 is read into JZSJData only for
                     ' these two tree tags.
                     Select Case Tag_treeview
-                        Case 1179648, 1183744
+                        Case FrmMain.TAG_JZ, 1183744
                             Tag_GFB0 = 1
                         Case Else
                             Tag_GFB0 = 0
@@ -368,7 +368,7 @@ _exit_read_:
                 ContorlType = CUShort(RealTimeData(&H52))
                 ' Below 20 these nine defaults are forced into InitConfig. Below 18 the block
                 ' after this also zeroes &H71 to &H7E, so both blocks apply.
-                If InitValue(0) = "HMP300-2" And RealTimeData(&H52) < 20 Then
+                If InitValue(0) = MODULE_STR And RealTimeData(&H52) < 20 Then
 
                     ReDim InData(c_TotalModConfigReg - 1)
                     InitConfig(&H48) = 0
@@ -383,7 +383,7 @@ _exit_read_:
                     InitConfig.CopyTo(InData, 0)
                 End If
 
-                If InitValue(0) = "HMP300-2" And RealTimeData(&H52) < 18 Then
+                If InitValue(0) = MODULE_STR And RealTimeData(&H52) < 18 Then
                     ReDim InData(c_TotalModConfigReg - 1)
                     InitConfig(&H71) = 0
                     InitConfig(&H72) = 0
@@ -420,26 +420,26 @@ _exit_read_:
                     FrmMain.ToolStripLabel4.Text = CStr(IIf(InitValue(1) = Language.英文, "Current Module:", "当前模块："))
                     FrmMain.ToolStripLabel4.Visible = True                 
 
-                    If InitValue(0) <> "HMP300-2" Then
+                    If InitValue(0) <> MODULE_STR Then
                         FrmMain.HSM300MenuItem.Checked = True
                         FrmMain.RPU560MenuItem.Checked = False
                         FrmMain.HSM300MenuItem.PerformClick()
                     End If
                     ' Only 0 and 360 change the model name. Any other value keeps the current
                     ' name.
-                    If RealTimeData(&H52) = 0 Then
-                        InitValue(0) = "HMP300-2"
-                        FrmMain.Text = "HMT300 V" & MODULE_VERSION
-                    ElseIf RealTimeData(&H52) = 360 Then
-                        InitValue(0) = "JNPDJCA/JNPDJCB"
-                        FrmMain.Text = "JNPDJCA/JNPDJCB V" & MODULE_VERSION
+                    If RealTimeData(&H52) = MODULE_TYPE Then
+                        InitValue(0) = MODULE_STR
+                        FrmMain.Text = HMT300_STR & " V" & MODULE_VERSION
+                    ElseIf RealTimeData(&H52) = MODULE_TYPE_EX Then
+                        InitValue(0) = MODULE_EX
+                        FrmMain.Text = MODULE_EX & " V" & MODULE_VERSION
                     End If
                     '模块型号：
                    
-                    If RealTimeData(&H52) = 0 Then
+                    If RealTimeData(&H52) = MODULE_TYPE Then
                         FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.英文, "HMT300 Module", "HMT300模块"))
-                    ElseIf RealTimeData(&H52) = 360 Then
-                        FrmMain.ToolStripTextBox4.Text = CStr(IIf(InitValue(1) = Language.英文, "JNPDJCA/JNPDJCB", "JNPDJCA/JNPDJCB"))
+                    ElseIf RealTimeData(&H52) = MODULE_TYPE_EX Then
+                        FrmMain.ToolStripTextBox4.Text = MODULE_EX
                     End If
 
                     FrmMain.ToolStripTextBox4.Visible = True
