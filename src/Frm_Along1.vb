@@ -114,7 +114,6 @@ Public Class Frm_Along1
     Public Sub fillData(ByVal selectNum As Integer, ByVal index As UInt16)
         Dim Address As Integer = 0
         Try
-            Address = 0
             ' Combo index n reads register n + 8, so index 28 reads register 36. This offset must
             ' match the item order in Str_Instrument_HGM9420N_C.
             Address = selectNum + 9 - 1
@@ -136,11 +135,10 @@ Public Class Frm_Along1
                 Case 45, 47, 49, 51, 53, 55, 57, 59, 61, 63, 65, 67
                     DisplayData(index, count) = Cint32((RealTimeData(Address - 1)) + Cuint32(RealTimeData(Address)) * 65536)
                 Case 78, 80, 89, 91
-                    ' Same low/high word pairing as above, but the sum is formatted as a
-                    ' whole-number string and converted back to Double on assignment.
-                    DisplayData(index, count) = Format(Cint32(Cuint32(RealTimeData(Address + 1)) * 65536 + RealTimeData(Address)), "0")
+                    ' Same low/high word pairing as above.
+                    DisplayData(index, count) = Cint32(Cuint32(RealTimeData(Address + 1)) * 65536 + RealTimeData(Address))
                 Case 79, 81, 90, 92
-                    DisplayData(index, count) = Format(Cint32(Cuint32(RealTimeData(Address)) * 65536 + RealTimeData(Address - 1)), "0")
+                    DisplayData(index, count) = Cint32(Cuint32(RealTimeData(Address)) * 65536 + RealTimeData(Address - 1))
                 Case Else
                     ' Any address not listed above is a single 16-bit register plotted as read.
                     DisplayData(index, count) = RealTimeData(Address)
@@ -158,7 +156,6 @@ Public Class Frm_Along1
     Public Sub fillData1(ByVal selectNum As Integer, ByVal index As UInt16)
         Dim Address As Integer = 0
         RealTimeData(36) = Int(Rnd() * 100)
-        Address = 0
         Address = selectNum + 9 - 1
         '计算各个数值
         DisplayData(index, count) = RealTimeData(Address)

@@ -91,13 +91,9 @@ Module MainF
         Config_To_String(1)
         ReadConfig = True
 _exit_read_:
-        For a = 0 To IndataConfig.Length - 1
-        Next
     End Function
 
     Private Sub Config_string_addr_init()
-        Dim b As UShort
-        b = 0
         Config_string_addr(0) = IndataConfig(CONFIG_PY7)
         Config_string_addr(1) = IndataConfig(CONFIG_PY7 + c_StrReg)
     End Sub
@@ -279,15 +275,15 @@ _exit_read_:
 
 
                     For i As Integer = 0 To c_TotalMonitorAlongReg - 1
-                        BitData(i) = CUShort(InData(i))
+                        BitData(i) = InData(i)
                     Next
 
                     For i As Integer = 0 To c_TotalMonitorAlongReg - 1
-                        RealTimeData(i) = CUShort(InData(i))
+                        RealTimeData(i) = InData(i)
                     Next
                     ' RealTimeData(&H52) names the model here, and is used again to choose the
                     ' model and the defaults in step 5.
-                    ContorlType = CUShort(RealTimeData(&H52))
+                    ContorlType = RealTimeData(&H52)
                     InitValue(0) = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, MODULE_STR)
                     FrmMain.Text = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, HMT300_STR) & " V" & MODULE_VERSION
                    
@@ -300,34 +296,27 @@ _exit_read_:
 
 
                     For i As Integer = 0 To c_TotalBitReg - 1
-                        BitData(i) = CUShort(InData(i))
+                        BitData(i) = InData(i)
                     Next
                     For i As Integer = 0 To c_TotalRealTimeReg - 1
-                        RealTimeData(i) = CUShort(InData(i))
+                        RealTimeData(i) = InData(i)
                     Next
-                    ContorlType = CUShort(RealTimeData(&H52))
+                    ContorlType = RealTimeData(&H52)
                     InitValue(0) = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, MODULE_STR)
                     FrmMain.Text = If(RealTimeData(&H52) = MODULE_TYPE_EX, MODULE_EX, HMT300_STR) & " V" & MODULE_VERSION
 
 
                    
-                    Dim Tag_GFB0 As Integer
                     ' The extra block of 34 registers from 9000 is read into JZSJData only for
                     ' these two tree tags.
-                    Select Case Tag_treeview
-                        Case FrmMain.TAG_JZ, 1183744
-                            Tag_GFB0 = 1
-                        Case Else
-                            Tag_GFB0 = 0
-                    End Select
-                    If Tag_GFB0 Then
+                    If Tag_treeview = FrmMain.TAG_JZ Or Tag_treeview = 1183744 Then
                         If Not ReadWriteData(ModAddr, 3, 9000, 34, 0) Then
                             WorkNum = 0 'flag clean 
                             Exit Sub
                         End If
 
                         For i As Integer = 0 To 34 - 1
-                            JZSJData(i) = CUShort(InData(i))
+                            JZSJData(i) = InData(i)
                         Next
                     Else
                     End If
@@ -365,7 +354,7 @@ _exit_read_:
 
                 Display_Output_Costom = True
 
-                ContorlType = CUShort(RealTimeData(&H52))
+                ContorlType = RealTimeData(&H52)
                 ' Below 20 these nine defaults are forced into InitConfig. Below 18 the block
                 ' after this also zeroes &H71 to &H7E, so both blocks apply.
                 If InitValue(0) = MODULE_STR And RealTimeData(&H52) < 20 Then
