@@ -1,4 +1,4 @@
-''' <summary>The jobs of Module_Main against the module's stand-in, and the checks of the answers.</summary>
+''' <summary>The steps of Module_Main against the module's stand-in, and the checks of the answers.</summary>
 Public Class SerialTests
     Inherits ProgramTest
 
