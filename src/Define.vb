@@ -1,9 +1,5 @@
 Module Define
 #Region "结构体定义"
-    ''' <summary>
-    ''' Cmd is a value type, so assigning ComCmd to another variable copies its instance fields.
-    ''' Changing that copy leaves ComCmd unchanged.
-    ''' </summary>
     Structure Cmd
         Dim RConfig As Boolean
         Dim WConfig As Boolean
@@ -17,10 +13,6 @@ Module Define
         Dim ReadJZData As Boolean
         Dim WriteJZData As UInteger
         Dim ReadMonitorAlong As Boolean
-        ''' <summary>
-        ''' These two members are Shared, so there is one copy for the whole program, not one per
-        ''' Cmd value. Every copy of ComCmd sees the same form and the same open flag.
-        ''' </summary>
         Public Shared FrmSBQ1 As System.Windows.Forms.Form
         Public Shared frmSBQOpen As Boolean = False
 
@@ -83,9 +75,6 @@ Module Define
     Public Const JZ_PY4 As Integer = 34
     Public Const RealData_PY1 As Integer = 189
 
-    ''' <summary>
-    ''' 其它 takes the value 2 implicitly.
-    ''' </summary>
     Public Enum Language
         简体中文 = 0
         英文 = 1
@@ -154,10 +143,6 @@ Module Define
 
     Public LCD_Buffer(87) As Byte
 
-    ''' <summary>
-    ''' VB array bounds are inclusive, so this is 1024 rows of 24 bytes. Likewise Ezk is 246×12, Tzk
-    ''' is 512×24, Qzk is 512×12, and LCD_Buffer holds 88 bytes.
-    ''' </summary>
     Public Hzk(1023, 23) As Byte
 
     Public Ezk(245, 11) As Byte
@@ -210,9 +195,6 @@ Module Define
     ''' </summary>
     Public InitValue(6) As String
 
-    ''' <summary>
-    ''' This array is 2×2.
-    ''' </summary>
     Public OperatePW(1, 1) As String
     ''''''''''''''''''''配置的WriteOnly和ReadOnly
     Public Config_string_define_dis(1) As String

@@ -1,7 +1,3 @@
-''' <summary>
-''' Module members are promoted to the HMP300 namespace. Code in that namespace can name Def_XY and
-''' the four label arrays without a Mod_Def_XY prefix.
-''' </summary>
 Module Mod_Def_XY
     ''' <summary>
     ''' Members have no explicit values, so each one equals its declaration position counted from 0.

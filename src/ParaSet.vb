@@ -232,10 +232,6 @@ Module ParaSet
                                         "User defined labels of the following new characters, you can write " & vbCrLf & "through USB connection, or you choose another character instead of.", _
                                         "(Custom)", "Block", "non-existent"}
 
-    ''' <summary>
-    ''' Curve is a Structure, so DisCurve exists from the start, but its Points array is Nothing
-    ''' until assigned.
-    ''' </summary>
     Public DisCurve As Curve
  
     Public EngState_C() As String = {"待机", "起动输出", "起动等待", "带载稳定", "等待带载", "瞬态故障", "正常运行", _
@@ -265,10 +261,6 @@ Module ParaSet
     Public Key_Output_C() As String = {"0 不使用", "1 起动按键", "2 停机按键", "3 复位按键", "4 消音按键", "5 机旁模式按键", "6 遥控模式按键"}
     Public Key_Output_E() As String = {"0 No Used", "1 Start Key", "2 Stop Key", "3 Closed Key", "4 Silencer Key", "5 Locale Mode Key", "6 Remote Mode Key"}
 
-    ''' <summary>
-    ''' Declared with an upper bound, so WTS has 4 elements and OPS has 8. All are Nothing until
-    ''' something assigns them.
-    ''' </summary>
     Public WTS_C(3) As String
     Public WTS_E(3) As String
     Public OPS_C(7) As String
@@ -428,10 +420,6 @@ Module ParaSet
         不存在
     End Enum
 
-    ''' <summary>
-    ''' X and Y are Short, limited to -32768 to 32767. This type is unrelated to the Points field of
-    ''' Curve, which holds Drawing.Point values.
-    ''' </summary>
     Public Structure Points
         Public X As Short
         Public Y As Short
